@@ -34,7 +34,9 @@ Public Class Form1
         Button2.Visible = True
 
         NextStep = False
-        ' Load has not returned yet, so the form only appears once it is shown here.
+        ' Load has not returned yet, so the form only appears once it is shown here. It is set
+        ' invisible first, since Mono maps the window only when Show changes Visible.
+        Me.Visible = False
         Me.Show()
         ' Waits until Button1 sets NextStep.
         Do Until NextStep
