@@ -37,7 +37,8 @@ Public Class GameTests
                     busy = False
                 End Try
                 If done < steps.Length AndAlso failure Is Nothing Then Return
-                If OpenDialog() IsNot Nothing Then OpenDialog().Close() : Return
+                Dim box = OpenDialog()
+                If box IsNot Nothing Then box.Close() : Return
                 timer.Stop()
                 Throw New StepsOver
             End Sub
@@ -179,13 +180,12 @@ Public Class GameTests
         Dim steps As New List(Of Action)
         Using game As New Form1
             For Each score In bands.Keys
-                Dim orders = score
                 steps.Add(Sub()
                               game.Timer1.Interval = 1000
                               game.Button1.PerformClick()
                           End Sub)
                 steps.Add(Sub()
-                              For taken = 1 To orders
+                              For taken = 1 To score
                                   TakeOrder(game)
                               Next
                               game.Timer1.Interval = 10
